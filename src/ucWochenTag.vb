@@ -1,0 +1,140 @@
+Imports MySql.Data.MySqlClient
+Imports IntraSell_DLL
+''' <summary>
+''' Shows one weekday of an employee's plan as two shifts (start, end, break) and writes each field
+''' to the database on its own.
+''' </summary>
+Public Class ucWochenTag
+    Property MitarbeiterIDNR As Integer
+    Property Wochentag As Integer
+    ''' <summary>
+    ''' MitarbeiterIDNR must be set before this call, because the rows are filtered by it and
+    ''' wochentagNr. Saving uses the Wochentag property, not wochentagNr.
+    ''' </summary>
+    Friend Sub LadeDaten(ByVal connString As String, mitarbeiter As dsArbeitszeiterfassung.ofmitarbeiterRow, wochentagNr As Integer)
+        Try
+            Dim ds As New dsArbeitszeiterfassung
+            Dim taWochenplan As New dsArbeitszeiterfassungTableAdapters.ofmitarbeiter_wochenplanTableAdapter
+            taWochenplan.Connection.ConnectionString = connString
+            taWochenplan.FillBy(ds._ofmitarbeiter_wochenplan, MitarbeiterIDNR, wochentagNr)
+            If ds._ofmitarbeiter_wochenplan.Rows.Count > 0 Then
+                Dim row As dsArbeitszeiterfassung._ofmitarbeiter_wochenplanRow = ds._ofmitarbeiter_wochenplan.Rows(0)
+                ' Keeps the "hh:mm" part of the stored time, so 08:30:00 shows as 08:30.
+                If Not IsDBNull(row.Start) Then txtStart.Text = row.Start.ToString.Substring(0, 5)
+                If Not IsDBNull(row.Ende) Then txtEnde.Text = row.Ende.ToString.Substring(0, 5)
+                ' The break is shown as stored, without any time formatting.
+                If Not IsDBNull(row.Pause) Then txtPause.Text = row.Pause.ToString
+
+                If Not IsDBNull(row.Start2) Then txtStart2.Text = row.Start2.ToString.Substring(0, 5)
+                If Not IsDBNull(row.Ende2) Then txtEnde2.Text = row.Ende2.ToString.Substring(0, 5)
+                If Not IsDBNull(row.Pause2) Then txtPause2.Text = row.Pause2.ToString
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs on Validated, so the field is written once each time focus leaves it, not on every
+    ''' keystroke.
+    ''' </summary>
+    Private Sub txtStart_TextChanged(sender As Object, e As EventArgs) Handles txtStart.Validated
+        Try
+            ' Only this one column is written. On a duplicate key the other fields of the row stay
+            ' as they are, and a new row gets only this column.
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Start) 
+values(@MitarbeiterIDNR, @Wochentag, @Start)
+ON DUPLICATE KEY UPDATE Start=@Start"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            cmd.Parameters.AddWithValue("Start", ToTimeSpan(txtStart.Text))
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Private Sub txtEnde_TextChanged(sender As Object, e As EventArgs) Handles txtEnde.Validated
+        Try
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende) 
+values(@MitarbeiterIDNR, @Wochentag, @Ende)
+ON DUPLICATE KEY UPDATE Ende=@Ende"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            cmd.Parameters.AddWithValue("Ende", ToTimeSpan(txtEnde.Text))
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Private Sub txtPause_TextChanged(sender As Object, e As EventArgs) Handles txtPause.Validated
+        Try
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause) 
+values(@MitarbeiterIDNR, @Wochentag, @Pause)
+ON DUPLICATE KEY UPDATE Pause=@Pause"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            ' The break goes to the database as raw text, without parsing.
+            cmd.Parameters.AddWithValue("Pause", txtPause.Text)
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Private Sub txtStart2_TextChanged(sender As Object, e As EventArgs) Handles txtStart2.Validated
+        Try
+            ' The parameter is named @Start here too, but it fills the Start2 column.
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Start2) 
+values(@MitarbeiterIDNR, @Wochentag, @Start)
+ON DUPLICATE KEY UPDATE Start2=@Start"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            cmd.Parameters.AddWithValue("Start", ToTimeSpan(txtStart2.Text))
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Private Sub txtEnde2_TextChanged(sender As Object, e As EventArgs) Handles txtEnde2.Validated
+        Try
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende2) 
+values(@MitarbeiterIDNR, @Wochentag, @Ende)
+ON DUPLICATE KEY UPDATE Ende2=@Ende"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            cmd.Parameters.AddWithValue("Ende", ToTimeSpan(txtEnde2.Text))
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Private Sub txtPause2_TextChanged(sender As Object, e As EventArgs) Handles txtPause2.Validated
+        Try
+            Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause2) 
+values(@MitarbeiterIDNR, @Wochentag, @Pause)
+ON DUPLICATE KEY UPDATE Pause2=@Pause"
+            Dim cmd As New MySqlCommand(SQLInsert)
+            cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
+            cmd.Parameters.AddWithValue("Wochentag", Wochentag)
+            cmd.Parameters.AddWithValue("Pause", txtPause2.Text)
+            RunSQL(cmd)
+        Catch ex As Exception
+            HandleAppError(ex, Nothing, True)
+        End Try
+    End Sub
+
+    Function ToTimeSpan(s As String) As TimeSpan
+        ' "8:30" parses as 8 h 30 min, while a bare "8" parses as 8 days. Empty or unparseable
+        ' text throws, so nothing is stored and the exception goes to HandleAppError.
+        Return TimeSpan.Parse(s)
+    End Function
+End Class
