@@ -266,6 +266,7 @@ Partial Class AZErfassung
         'dgvArbeitszeit
         '
         Me.dgvArbeitszeit.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.dgvArbeitszeit.AllowUserToAddRows = False
         Me.dgvArbeitszeit.AutoGenerateColumns = False
         Me.dgvArbeitszeit.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvArbeitszeit.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DatumDataGridViewTextBoxColumn, Me.StartDataGridViewTextBoxColumn, Me.EndeDataGridViewTextBoxColumn, Me.PauseDataGridViewTextBoxColumn, Me.Start2, Me.Ende2, Me.Pause2, Me.Art, Me.SollStundenDataGridViewTextBoxColumn, Me.IstStunden, Me.Notiz})

@@ -52,7 +52,8 @@ Public Class AZErfassung
             ' employee, year and month are all valid. A failure during this restore is ignored.
             Try
                 If ExistsVarValue("ARBEITSZEIT_IDNR") Then
-                    cbMitarbeiter.SelectedValue = VarValue("ARBEITSZEIT_IDNR")
+                    ' The combo's values are numbers, and SelectedValue only finds a value of the same type.
+                    cbMitarbeiter.SelectedValue = CInt(VarValue("ARBEITSZEIT_IDNR"))
                 End If
 
                 If ExistsVarValue("ARBEITSZEIT_JAHR") Then
@@ -325,6 +326,18 @@ Public Class AZErfassung
             ModuleMessages.HandleAppError(ex, Nothing, False)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The employee's plan row for that weekday (1 Monday to 7 Sunday), or Nothing where there is none.
+    ''' </summary>
+    Private Function WochenplanLaden(connStr As String, mitarbeiterIdnr As Integer, wochentag As Integer) As TorraRa.dsArbeitszeiterfassung._ofmitarbeiter_wochenplanRow
+        Dim ds As New dsArbeitszeiterfassung
+        Dim taWochenplan As New dsArbeitszeiterfassungTableAdapters.ofmitarbeiter_wochenplanTableAdapter
+        taWochenplan.Connection.ConnectionString = connStr
+        taWochenplan.FillBy(ds._ofmitarbeiter_wochenplan, mitarbeiterIdnr, wochentag)
+        If ds._ofmitarbeiter_wochenplan.Rows.Count = 0 Then Return Nothing
+        Return ds._ofmitarbeiter_wochenplan.Rows(0)
+    End Function
 
     Private Sub ButtonDruckenWochenplan_Click(sender As Object, e As EventArgs) Handles ButtonDruckenWochenplan.Click
         Try

@@ -47,6 +47,7 @@ Partial Class AZWochenplan
         '
         'DataGridView1
         '
+        Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IdDataGridViewTextBoxColumn, Me.MitarbeiterIdnrDataGridViewTextBoxColumn, Me.WochentagDataGridViewTextBoxColumn, Me.StartDataGridViewTextBoxColumn, Me.EndeDataGridViewTextBoxColumn, Me.PauseDataGridViewTextBoxColumn, Me.Start2DataGridViewTextBoxColumn, Me.Ende2DataGridViewTextBoxColumn, Me.Pause2DataGridViewTextBoxColumn, Me.ArtDataGridViewTextBoxColumn, Me.SollStundenDataGridViewTextBoxColumn, Me.ErfasstAmDataGridViewTextBoxColumn, Me.NotizDataGridViewTextBoxColumn})
