@@ -385,12 +385,11 @@ Namespace dsArbeitszeiterfassungTableAdapters
             End Using
         End Function
 
-        ''' <summary>A command whose parameters take the row's columns; Id, the key, its original value.</summary>
+        ''' <summary>A command whose parameters take the values of the row's columns.</summary>
         Private Function Befehl(sql As String, spaltenNamen As IEnumerable(Of String)) As MySqlCommand
             Dim command As New MySqlCommand(sql, Connection)
             For Each spalte In spaltenNamen
-                command.Parameters.Add(New MySqlParameter With {.ParameterName = "@" & spalte, .SourceColumn = spalte,
-                                       .SourceVersion = If(spalte = "Id", DataRowVersion.Original, DataRowVersion.Current)})
+                command.Parameters.Add(New MySqlParameter With {.ParameterName = "@" & spalte, .SourceColumn = spalte})
             Next
             Return command
         End Function

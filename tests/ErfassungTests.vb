@@ -94,14 +94,18 @@ Public Class ErfassungTests
     End Sub
 
     <Fact>
-    Public Sub NavigatorSpeichertBearbeiteteZeile()
+    Public Sub NavigatorSpeichertBearbeiteteUndGeloeschteZeilen()
         Dim form = ErfassungMitZweiMitarbeitern()
         Waehlen(form, 1, "2025", "2")
+        Dim navigator = Element(Of BindingNavigator)(form, "ParentBindingNavigator")
 
         Eintragen(Grid(form), 0, "Notiz", "Inventur")
-        Klick(Element(Of BindingNavigator)(form, "ParentBindingNavigator").Items("bindingNavigatorSaveItem"))
+        Grid(form).CurrentCell = Grid(form).Rows(27).Cells(0)
+        Klick(navigator.DeleteItem)
+        Klick(navigator.Items("bindingNavigatorSaveItem"))
 
         Assert.Equal("Inventur", Wert("SELECT Notiz FROM `ofmitarbeiter-arbeitszeit` WHERE Datum = '2025-02-01'"))
+        Assert.Equal(27, Tage(1, 2025, 2))
     End Sub
 
     <Fact>
