@@ -16,9 +16,7 @@ Public Module FunctionsVars
     End Function
 
     Public Function VarValue(name As String) As String
-        Dim value = VarCommand("SELECT value FROM vars WHERE name = @name", name).ExecuteScalar()
-        If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
-        Return value.ToString()
+        Return AlsText(VarCommand("SELECT value FROM vars WHERE name = @name", name).ExecuteScalar())
     End Function
 
     Public Sub SetVarValue(name As String, value As String)
@@ -29,7 +27,11 @@ Public Module FunctionsVars
 
     ''' <summary>The first column of the query's first row as text; Nothing where there is none.</summary>
     Public Function FirstRow(sql As String) As String
-        Dim value = New MySqlCommand(sql, CurrentDB).ExecuteScalar()
+        Return AlsText(New MySqlCommand(sql, CurrentDB).ExecuteScalar())
+    End Function
+
+    ''' <summary>A query's scalar as text; Nothing where there is no row or the value is null.</summary>
+    Private Function AlsText(value As Object) As String
         If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
         Return value.ToString()
     End Function
