@@ -51,12 +51,12 @@ Public Class ErfassungTests
     <Fact>
     Public Sub WahlWirdBeimNaechstenOeffnenWiederGewaehlt()
         Dim form = ErfassungMitZweiMitarbeitern()
-        Waehlen(form, 2, "2025", "2")
+        Waehlen(form, 1, "2025", "2")
         Klick(Element(Of Button)(form, "ButtonSchliessen"))
 
         Dim wieder = Zeigen(New AZErfassung)
 
-        Assert.Equal(2, Element(Of ComboBox)(wieder, "cbMitarbeiter").SelectedValue)
+        Assert.Equal(1, Element(Of ComboBox)(wieder, "cbMitarbeiter").SelectedValue)
         Assert.Equal("2025", Element(Of ComboBox)(wieder, "cbJahr").Text)
         Assert.Equal("2", Element(Of ComboBox)(wieder, "cbMonat").Text)
         Assert.Equal(28, Grid(wieder).Rows.Count)
