@@ -161,8 +161,9 @@ Public Class AZErfassung
 
             Spreichern(sender, e)
             ' The reload clears the table before filling it, so it shows what the database now
-            ' holds.
-            LadeDaten()
+            ' holds. After a failed save rows are still changed, and the reload is left out so
+            ' that the edits stay.
+            If Not DsArbeitszeiterfassung.HasChanges() Then LadeDaten()
 
         Catch ex As Exception
             ModuleMessages.HandleAppError(ex, Nothing, False)

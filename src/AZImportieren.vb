@@ -97,9 +97,8 @@ ON DUPLICATE KEY UPDATE Start=@Start, Ende=@Ende, Pause=@Pause, Notiz=@Notiz
         mitarbeiterInsert.Parameters.AddWithValue("Name", azPerson.name)
         mitarbeiterInsert.ExecuteNonQuery()
 
-        ' Reads the new idnr back by name, so this only ends once the inserted row matches the
-        ' LIKE lookup above.
-        Return GetOrSelectMitarbeiter(azPerson)
+        ' The new idnr comes from the insert, as the LIKE lookup above may not match every name.
+        Return CInt(mitarbeiterInsert.LastInsertedId)
     End Function
 
     Private Sub AZImportieren_Load(sender As Object, e As EventArgs) Handles Me.Load

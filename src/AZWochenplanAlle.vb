@@ -36,7 +36,10 @@ Public Class AZWochenplanAlle
 
             ' Clearing first also removes the designer's placeholder plan, so the panel holds
             ' exactly one plan per loaded row.
+            ' The removed plans are disposed, so that their window handles are released.
+            Dim altePlaene = FlowLayoutPanel1.Controls.Cast(Of Control).ToList()
             FlowLayoutPanel1.Controls.Clear()
+            altePlaene.ForEach(Sub(plan) plan.Dispose())
 
             For Each row As dsArbeitszeiterfassung.ofmitarbeiterRow In Data.ofmitarbeiter.Rows
                 Dim contract As New ucMitarbeiterWochenPlan()

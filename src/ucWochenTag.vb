@@ -20,17 +20,17 @@ Public Class ucWochenTag
             If ds._ofmitarbeiter_wochenplan.Rows.Count > 0 Then
                 Dim row As dsArbeitszeiterfassung._ofmitarbeiter_wochenplanRow = ds._ofmitarbeiter_wochenplan.Rows(0)
                 ' Keeps the "hh:mm" part of the stored time, so 08:30:00 shows as 08:30.
-                If Not IsDBNull(row.Start) Then txtStart.Text = row.Start.ToString.Substring(0, 5)
-                If Not IsDBNull(row.Ende) Then txtEnde.Text = row.Ende.ToString.Substring(0, 5)
+                If Not row.IsStartNull Then txtStart.Text = row.Start.ToString.Substring(0, 5)
+                If Not row.IsEndeNull Then txtEnde.Text = row.Ende.ToString.Substring(0, 5)
                 ' The break is shown as stored, without any time formatting.
-                If Not IsDBNull(row.Pause) Then txtPause.Text = row.Pause.ToString
+                If Not row.IsPauseNull Then txtPause.Text = row.Pause.ToString
 
-                If Not IsDBNull(row.Start2) Then txtStart2.Text = row.Start2.ToString.Substring(0, 5)
-                If Not IsDBNull(row.Ende2) Then txtEnde2.Text = row.Ende2.ToString.Substring(0, 5)
-                If Not IsDBNull(row.Pause2) Then txtPause2.Text = row.Pause2.ToString
+                If Not row.IsStart2Null Then txtStart2.Text = row.Start2.ToString.Substring(0, 5)
+                If Not row.IsEnde2Null Then txtEnde2.Text = row.Ende2.ToString.Substring(0, 5)
+                If Not row.IsPause2Null Then txtPause2.Text = row.Pause2.ToString
             End If
         Catch ex As Exception
-
+            HandleAppError(ex, Nothing, False)
         End Try
     End Sub
 
@@ -78,8 +78,8 @@ ON DUPLICATE KEY UPDATE Pause=@Pause"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
-            ' The break goes to the database as raw text, without parsing.
-            cmd.Parameters.AddWithValue("Pause", txtPause.Text)
+            ' The break goes to the database as typed text, without parsing; an empty field clears it.
+            cmd.Parameters.AddWithValue("Pause", If(txtPause.Text = "", DBNull.Value, CObj(txtPause.Text)))
             RunSQL(cmd)
         Catch ex As Exception
             HandleAppError(ex, Nothing, True)
@@ -125,16 +125,19 @@ ON DUPLICATE KEY UPDATE Pause2=@Pause"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
-            cmd.Parameters.AddWithValue("Pause", txtPause2.Text)
+            cmd.Parameters.AddWithValue("Pause", If(txtPause2.Text = "", DBNull.Value, CObj(txtPause2.Text)))
             RunSQL(cmd)
         Catch ex As Exception
             HandleAppError(ex, Nothing, True)
         End Try
     End Sub
 
-    Function ToTimeSpan(s As String) As TimeSpan
-        ' "8:30" parses as 8 h 30 min, while a bare "8" parses as 8 days. Empty or unparseable
-        ' text throws, so nothing is stored and the exception goes to HandleAppError.
+    Function ToTimeSpan(s As String) As Object
+        ' "8:30" parses as 8 h 30 min and a bare "8" as 8 h. An empty field gives DBNull, which
+        ' clears the stored time. Unparseable text throws, so nothing is stored and the exception
+        ' goes to HandleAppError.
+        If s = "" Then Return DBNull.Value
+        If Integer.TryParse(s, Nothing) Then Return TimeSpan.FromHours(s)
         Return TimeSpan.Parse(s)
     End Function
 End Class

@@ -94,6 +94,19 @@ Public Class ErfassungTests
     End Sub
 
     <Fact>
+    Public Sub AbgelehntesSpeichernBehaeltDieEingaben()
+        Dim form = ErfassungMitZweiMitarbeitern()
+        Waehlen(form, 1, "2025", "2")
+        Dim notiz = String.Concat(Enumerable.Repeat("Inventur ", 120))
+
+        Eintragen(Grid(form), 2, "Notiz", notiz)
+        Dim fehler = Klick(Element(Of Button)(form, "btnSpeichern"))
+
+        Assert.Contains("Data too long", fehler)
+        Assert.Equal(notiz, Grid(form).Rows(2).Cells("Notiz").Value)
+    End Sub
+
+    <Fact>
     Public Sub NavigatorSpeichertBearbeiteteUndGeloeschteZeilen()
         Dim form = ErfassungMitZweiMitarbeitern()
         Waehlen(form, 1, "2025", "2")

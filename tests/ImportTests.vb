@@ -22,11 +22,11 @@ Public Class ImportTests
                 ""customer"": ""Kunde"", ""place"": ""Ort"", ""overnight"": " & overnight & ", ""note"": ""Tätigkeit"", ""comment"": ""Text""}]}"
     End Function
 
-    ''' <summary>Writes the server's sheets: Muster and Neumann of restaurant-1 in January, Muster in February, Andere of restaurant-2.</summary>
+    ''' <summary>Writes the server's sheets: Muster and Neumann of restaurant-1 in January, Muster in February, Nord\Team in March, Andere of restaurant-2.</summary>
     Private Shared Sub Blaetter(Optional start As String = "08:00")
         File.WriteAllText(Datei, "[" & String.Join(",", Blatt("Muster", """restaurant-1""", 1, start, "true"), Blatt("Neumann", """restaurant-1""", 1, start, """false"""),
                                                    Blatt("Muster", """restaurant-1""", 2, start, "true"), Blatt("Andere", """restaurant-2""", 1, start, "true"),
-                                                   Blatt("Zitat", """Torra\""Ra""", 1, start, "true")) & "]")
+                                                   Blatt("Nord\\Team", """restaurant-1""", 3, start, "true"), Blatt("Zitat", """Torra\""Ra""", 1, start, "true")) & "]")
         Dim gestartet = Server.Value
     End Sub
 
@@ -76,6 +76,17 @@ Public Class ImportTests
 
         Assert.Equal("3", Wert("SELECT COUNT(*) FROM ofmitarbeiter"))
         Assert.Equal("2|07:00:00", Wert("SELECT CONCAT(COUNT(*), '|', MIN(Start)) FROM `ofmitarbeiter-arbeitszeit`"))
+    End Sub
+
+    <Fact>
+    Public Sub NameMitRueckstrichWirdEinmalAngelegt()
+        Dim form = Importieren()
+        Element(Of TextBox)(form, "TextBoxMonat").Text = "3"
+        Klick(Element(Of Button)(form, "ButtonDatenholen"))
+
+        Klick(Element(Of Button)(form, "ButtonDatenImportieren"))
+
+        Assert.Equal("3|Nord\Team", Wert("SELECT CONCAT((SELECT COUNT(*) FROM ofmitarbeiter), '|', m.Name) FROM `ofmitarbeiter-arbeitszeit` a JOIN ofmitarbeiter m ON m.idnr = a.MitarbeiterIdnr"))
     End Sub
 
     <Fact>

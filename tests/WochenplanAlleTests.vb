@@ -1,9 +1,10 @@
 Public Class WochenplanAlleTests
 
-    ''' <summary>AZErfassung with a Monday plan of Max (08:00-12:00, Pause 30) and a Tuesday plan of Erika (09:15-13:00).</summary>
+    ''' <summary>AZErfassung with a Monday plan of Max (08:00-12:00, Pause 30), a Tuesday plan of Erika (09:15-13:00) and her Wednesday afternoon (13:00-17:00).</summary>
     Private Shared Function ErfassungMitPlaenen() As AZErfassung
         Dim form = ErfassungMitZweiMitarbeitern()
         Sql("INSERT INTO `ofmitarbeiter-wochenplan` (MitarbeiterIdnr, Wochentag, Start, Ende, Pause) VALUES (1, 1, '08:00', '12:00', 30), (2, 2, '09:15', '13:00', 0)")
+        Sql("INSERT INTO `ofmitarbeiter-wochenplan` (MitarbeiterIdnr, Wochentag, Start2, Ende2) VALUES (2, 3, '13:00', '17:00')")
         Return form
     End Function
 
@@ -30,6 +31,7 @@ Public Class WochenplanAlleTests
             Assert.Equal("09:15|13:00|0", Feld(liste(0), 2, "txtStart").Text & "|" & Feld(liste(0), 2, "txtEnde").Text & "|" & Feld(liste(0), 2, "txtPause").Text)
             Assert.Equal("08:00|12:00|30", Feld(liste(1), 1, "txtStart").Text & "|" & Feld(liste(1), 1, "txtEnde").Text & "|" & Feld(liste(1), 1, "txtPause").Text)
             Assert.Equal("", Feld(liste(1), 2, "txtStart").Text)
+            Assert.Equal("|13:00|17:00", Feld(liste(0), 3, "txtStart").Text & "|" & Feld(liste(0), 3, "txtStart2").Text & "|" & Feld(liste(0), 3, "txtEnde2").Text)
         Next
     End Sub
 
@@ -45,7 +47,7 @@ Public Class WochenplanAlleTests
     End Sub
 
     <Fact>
-    Public Sub ZeitWirdBeimVerlassenDesFeldesGespeichertTextOhneZeitNicht()
+    Public Sub ZeitWirdBeimVerlassenDesFeldesGespeichertTextOhneZeitNichtLeeresFeldLoescht()
         Klick(Element(Of Button)(ErfassungMitPlaenen(), "ButtonWochenplan"))
         Dim max = Zeilen(Offen(Of AZWochenplanAlle)())(1)
 
@@ -63,6 +65,18 @@ Public Class WochenplanAlleTests
                                End Sub)
         Assert.Contains("FormatException", fehler)
         Assert.Equal("12:00:00", Wert("SELECT Ende FROM `ofmitarbeiter-wochenplan` WHERE MitarbeiterIdnr = 1 AND Wochentag = 1"))
+
+        Meldungen(Sub()
+                      Feld(max, 3, "txtEnde").Focus()
+                      Feld(max, 3, "txtEnde").Text = "16"
+                      Feld(max, 1, "txtStart").Focus()
+                      Feld(max, 1, "txtStart").Text = ""
+                      Feld(max, 1, "txtPause").Focus()
+                      Feld(max, 1, "txtPause").Text = ""
+                      Feld(max, 3, "txtStart").Focus()
+                  End Sub)
+        Assert.Equal("16:00:00", Wert("SELECT Ende FROM `ofmitarbeiter-wochenplan` WHERE MitarbeiterIdnr = 1 AND Wochentag = 3"))
+        Assert.Null(Wert("SELECT COALESCE(Start, Pause) FROM `ofmitarbeiter-wochenplan` WHERE MitarbeiterIdnr = 1 AND Wochentag = 1"))
     End Sub
 
 End Class
