@@ -38,7 +38,7 @@ Public Class ucWochenTag
     ''' Runs on Validated, so the field is written once each time focus leaves it, not on every
     ''' keystroke.
     ''' </summary>
-    Private Sub txtStart_TextChanged(sender As Object, e As EventArgs) Handles txtStart.Validated
+    Private Sub txtStart_Validated(sender As Object, e As EventArgs) Handles txtStart.Validated
         Try
             ' Only this one column is written. On a duplicate key the other fields of the row stay
             ' as they are, and a new row gets only this column.
@@ -55,7 +55,7 @@ ON DUPLICATE KEY UPDATE Start=@Start"
         End Try
     End Sub
 
-    Private Sub txtEnde_TextChanged(sender As Object, e As EventArgs) Handles txtEnde.Validated
+    Private Sub txtEnde_Validated(sender As Object, e As EventArgs) Handles txtEnde.Validated
         Try
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende) 
 values(@MitarbeiterIDNR, @Wochentag, @Ende)
@@ -70,7 +70,7 @@ ON DUPLICATE KEY UPDATE Ende=@Ende"
         End Try
     End Sub
 
-    Private Sub txtPause_TextChanged(sender As Object, e As EventArgs) Handles txtPause.Validated
+    Private Sub txtPause_Validated(sender As Object, e As EventArgs) Handles txtPause.Validated
         Try
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause) 
 values(@MitarbeiterIDNR, @Wochentag, @Pause)
@@ -86,7 +86,7 @@ ON DUPLICATE KEY UPDATE Pause=@Pause"
         End Try
     End Sub
 
-    Private Sub txtStart2_TextChanged(sender As Object, e As EventArgs) Handles txtStart2.Validated
+    Private Sub txtStart2_Validated(sender As Object, e As EventArgs) Handles txtStart2.Validated
         Try
             ' The parameter is named @Start here too, but it fills the Start2 column.
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Start2) 
@@ -102,7 +102,7 @@ ON DUPLICATE KEY UPDATE Start2=@Start"
         End Try
     End Sub
 
-    Private Sub txtEnde2_TextChanged(sender As Object, e As EventArgs) Handles txtEnde2.Validated
+    Private Sub txtEnde2_Validated(sender As Object, e As EventArgs) Handles txtEnde2.Validated
         Try
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende2) 
 values(@MitarbeiterIDNR, @Wochentag, @Ende)
@@ -117,7 +117,7 @@ ON DUPLICATE KEY UPDATE Ende2=@Ende"
         End Try
     End Sub
 
-    Private Sub txtPause2_TextChanged(sender As Object, e As EventArgs) Handles txtPause2.Validated
+    Private Sub txtPause2_Validated(sender As Object, e As EventArgs) Handles txtPause2.Validated
         Try
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause2) 
 values(@MitarbeiterIDNR, @Wochentag, @Pause)
