@@ -24,14 +24,14 @@ Public Class AZWochenplanAlle
 
             '--- Connection herstellen
             Dim Data As New dsArbeitszeiterfassung
-            Dim taAuftraege As New dsArbeitszeiterfassungTableAdapters.ofmitarbeiterTableAdapter
-            taAuftraege.Connection.ConnectionString = ConnectionString
+            Dim taMitarbeiter As New dsArbeitszeiterfassungTableAdapters.ofmitarbeiterTableAdapter
+            taMitarbeiter.Connection.ConnectionString = ConnectionString
             ' A missing or empty position loads all employees; any other text is passed to FillBy
             ' as a filter.
             If position Is Nothing OrElse position = "" Then
-                taAuftraege.Fill(Data.ofmitarbeiter)
+                taMitarbeiter.Fill(Data.ofmitarbeiter)
             Else
-                taAuftraege.FillBy(Data.ofmitarbeiter, position)
+                taMitarbeiter.FillBy(Data.ofmitarbeiter, position)
             End If
 
             ' Clearing first also removes the designer's placeholder plan, so the panel holds
@@ -42,9 +42,9 @@ Public Class AZWochenplanAlle
             altePlaene.ForEach(Sub(plan) plan.Dispose())
 
             For Each row As dsArbeitszeiterfassung.ofmitarbeiterRow In Data.ofmitarbeiter.Rows
-                Dim contract As New ucMitarbeiterWochenPlan()
-                contract.LadeDaten(ConnectionString, row)
-                FlowLayoutPanel1.Controls.Add(contract)
+                Dim mitarbeiterPlan As New ucMitarbeiterWochenPlan()
+                mitarbeiterPlan.LadeDaten(ConnectionString, row)
+                FlowLayoutPanel1.Controls.Add(mitarbeiterPlan)
             Next
 
         Catch ex As Exception
