@@ -220,7 +220,6 @@ Public Class AZErfassung
 
             ' The grid's new-row placeholder has no bound item, so it is skipped.
             If dgvArbeitszeit.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then
-                Dim dgvRow As DataGridViewRow = dgvArbeitszeit.Rows(e.RowIndex)
                 Dim row As TorraRa.dsArbeitszeiterfassung._ofmitarbeiter_arbeitszeitRow = dgvArbeitszeit.Rows(e.RowIndex).DataBoundItem.row
 
                 ' Saturdays are light gray and Sundays are darker gray.
@@ -393,11 +392,11 @@ Public Class AZErfassung
             ReportViewer1.LocalReport.ReportEmbeddedResource = "TorraRa." & reportName
             Dim rdsDatasource As New ReportDataSource("dsArbeitszeit", ds._ofmitarbeiter_arbeitszeit)
 
-            Dim t As String = FunctionsVars.VarValue("FIRMA")
+            Dim firma As String = FunctionsVars.VarValue("FIRMA")
             Dim mitarbeiterName = FunctionsVars.FirstRow("select concat(ifnull(vorname,''), ' ', name) as namen from ofmitarbeiter where idnr=" & idnrmitarbeiter)
             ReportViewer1.LocalReport.DataSources.Add(rdsDatasource)
             ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Mitarbeiter", mitarbeiterName))
-            ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Firma", t))
+            ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Firma", firma))
             ReportViewer1.RefreshReport()
         Catch ex As Exception
             ModuleMessages.HandleAppError(ex, Nothing, False)
@@ -425,11 +424,11 @@ Public Class AZErfassung
             ReportViewer1.LocalReport.ReportEmbeddedResource = "TorraRa." & reportName
             Dim rdsDatasource As New ReportDataSource("DataSetWochenplan", ds.Wochenplan)
 
-            Dim t As String = FunctionsVars.VarValue("FIRMA")
+            Dim firma As String = FunctionsVars.VarValue("FIRMA")
             Dim mitarbeiterName = FunctionsVars.FirstRow("select name from ofmitarbeiter where idnr=" & idnrmitarbeiter)
             ReportViewer1.LocalReport.DataSources.Add(rdsDatasource)
             ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Mitarbeiter", mitarbeiterName))
-            ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Firma", t))
+            ReportViewer1.LocalReport.SetParameters(New Microsoft.Reporting.WinForms.ReportParameter("Firma", firma))
             ReportViewer1.RefreshReport()
         Catch ex As Exception
             ModuleMessages.HandleAppError(ex, Nothing, False)
