@@ -41,10 +41,12 @@ Public Class ucWochenTag
     Private Sub txtStart_Validated(sender As Object, e As EventArgs) Handles txtStart.Validated
         Try
             ' Only this one column is written. On a duplicate key the other fields of the row stay
-            ' as they are, and a new row gets only this column.
+            ' as they are, and a new row gets only this column. An empty field only clears the column
+            ' of an existing row, so it makes no row.
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Start) 
 values(@MitarbeiterIDNR, @Wochentag, @Start)
 ON DUPLICATE KEY UPDATE Start=@Start"
+            If txtStart.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Start=@Start where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
@@ -60,6 +62,7 @@ ON DUPLICATE KEY UPDATE Start=@Start"
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende) 
 values(@MitarbeiterIDNR, @Wochentag, @Ende)
 ON DUPLICATE KEY UPDATE Ende=@Ende"
+            If txtEnde.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Ende=@Ende where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
@@ -75,6 +78,7 @@ ON DUPLICATE KEY UPDATE Ende=@Ende"
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause) 
 values(@MitarbeiterIDNR, @Wochentag, @Pause)
 ON DUPLICATE KEY UPDATE Pause=@Pause"
+            If txtPause.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Pause=@Pause where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
@@ -92,6 +96,7 @@ ON DUPLICATE KEY UPDATE Pause=@Pause"
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Start2) 
 values(@MitarbeiterIDNR, @Wochentag, @Start)
 ON DUPLICATE KEY UPDATE Start2=@Start"
+            If txtStart2.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Start2=@Start where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
@@ -107,6 +112,7 @@ ON DUPLICATE KEY UPDATE Start2=@Start"
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Ende2) 
 values(@MitarbeiterIDNR, @Wochentag, @Ende)
 ON DUPLICATE KEY UPDATE Ende2=@Ende"
+            If txtEnde2.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Ende2=@Ende where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)
@@ -122,6 +128,7 @@ ON DUPLICATE KEY UPDATE Ende2=@Ende"
             Dim SQLInsert = "Insert into `ofmitarbeiter-wochenplan` (MitarbeiterIDNR, Wochentag, Pause2) 
 values(@MitarbeiterIDNR, @Wochentag, @Pause)
 ON DUPLICATE KEY UPDATE Pause2=@Pause"
+            If txtPause2.Text = "" Then SQLInsert = "Update `ofmitarbeiter-wochenplan` set Pause2=@Pause where MitarbeiterIDNR=@MitarbeiterIDNR and Wochentag=@Wochentag"
             Dim cmd As New MySqlCommand(SQLInsert)
             cmd.Parameters.AddWithValue("MitarbeiterIDNR", MitarbeiterIDNR)
             cmd.Parameters.AddWithValue("Wochentag", Wochentag)

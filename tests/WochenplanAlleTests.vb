@@ -77,6 +77,15 @@ Public Class WochenplanAlleTests
                   End Sub)
         Assert.Equal("16:00:00", Wert("SELECT Ende FROM `ofmitarbeiter-wochenplan` WHERE MitarbeiterIdnr = 1 AND Wochentag = 3"))
         Assert.Null(Wert("SELECT COALESCE(Start, Pause) FROM `ofmitarbeiter-wochenplan` WHERE MitarbeiterIdnr = 1 AND Wochentag = 1"))
+
+        ' Leaving the empty fields of a day with no plan row, and closing the window, adds no row.
+        Meldungen(Sub()
+                      For Each name In {"txtStart", "txtEnde", "txtPause", "txtStart2", "txtEnde2", "txtPause2", "txtStart"}
+                          Feld(max, 4, name).Focus()
+                      Next
+                      Offen(Of AZWochenplanAlle)().Close()
+                  End Sub)
+        Assert.Equal("4", Wert("SELECT COUNT(*) FROM `ofmitarbeiter-wochenplan`"))
     End Sub
 
 End Class
